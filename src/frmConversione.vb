@@ -354,8 +354,8 @@ Public Class frmConversione
             MyConversTxt(i).Visible = False
         Next
         MyGroup.Visible = False
-        MyConversLbl(0).Text = "HbA1c%"
-        MyConversLbl(1).Text = "mmol/mol"
+        MyConversLbl(0).Text = "mmol/mol"
+        MyConversLbl(1).Text = "HbA1c%"
         QualeTextCambia = -1
         MyConversTxt(0).Text = "0"
         MyConversTxt(1).Text = "0"
