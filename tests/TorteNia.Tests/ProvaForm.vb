@@ -41,7 +41,6 @@ Public MustInherit Class ProvaForm
     ''' </summary>
     Protected Shared Function TitoloMessaggio(azione As Action) As String
         Dim titolo As String = Nothing
-        Dim aperte As Integer = Application.OpenForms.Count
         Dim orologio As New Timer With {.Interval = 300}
         AddHandler orologio.Tick, Sub()
                                       orologio.Stop()
