@@ -284,7 +284,7 @@ Module basDati
         arClassiDiabete(0).Patologie = 0
         arClassiDiabete(0).PatologieNO = 0
         arClassiDiabete(0).F2Scelta = 0
-        arClassiDiabete(0).EffCollaterali = 160
+        arClassiDiabete(0).EffCollaterali = 96
 
         arClassiDiabete(1).IdClasse = 1
         arClassiDiabete(1).Classe = "Dipeptidil-peptidasi IV" & vbNewLine & "inibitori - Gliptine"

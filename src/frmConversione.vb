@@ -81,7 +81,7 @@ Public Class frmConversione
                 Case 1
                     sngFattoreConversione(0) = 1.0936132983
                     sngFattoreConversione(1) = 0.03280839895
-                    sngFattoreConversione(2) = 0.03938558487
+                    sngFattoreConversione(2) = 0.03937007874
                     sngFattoreConvDx(0) = 3 : sngFattoreConvDx(1) = 12
                     sngFattoreConvSn(0) = 100 : sngFattoreConvSn(1) = 10
                 Case 2
@@ -91,9 +91,9 @@ Public Class frmConversione
                     sngFattoreConvDx(0) = 1.15081091157 : sngFattoreConvDx(1) = 1760
                     sngFattoreConvSn(0) = 1 : sngFattoreConvSn(1) = 1000
                 Case 3
-                    sngFattoreConversione(0) = 1.34048257372
+                    sngFattoreConversione(0) = 1.30795061931
                     sngFattoreConversione(1) = 0.03531472482
-                    sngFattoreConversione(2) = 0.06109593895
+                    sngFattoreConversione(2) = 0.06102374409
                     sngFattoreConvDx(0) = 27 : sngFattoreConvDx(1) = 1728
                     sngFattoreConvSn(0) = 1000 : sngFattoreConvSn(1) = 1000
                 Case 4
@@ -116,7 +116,7 @@ Public Class frmConversione
                     sngFattoreConvSn(0) = 1000 : sngFattoreConvSn(1) = 1
                 Case 7
                     sngFattoreConversione(0) = 0.38611529402
-                    sngFattoreConversione(1) = 1.20048019207
+                    sngFattoreConversione(1) = 1.1959900463
                     sngFattoreConversione(2) = 0.001076565326
                     sngFattoreConvDx(0) = 3097600 : sngFattoreConvDx(1) = 9
                     sngFattoreConvSn(0) = 1000000 : sngFattoreConvSn(1) = 10000
@@ -245,9 +245,7 @@ Public Class frmConversione
                         VGenerico = True
                     Else
                         MyInternalControl(0).Text = Format((ValorePartenza - 32) / 1.8, StrFormattazione)
-                        ' 0.444444 is 0.8 / 1.8 cut to six places, so 212 °F shows 79.99992 rather
-                        ' than 80.
-                        MyInternalControl(2).Text = Format((ValorePartenza - 32) * 0.444444, StrFormattazione)
+                        MyInternalControl(2).Text = Format((ValorePartenza - 32) / 2.25, StrFormattazione)
                         MyInternalControl(3).Text = Format((ValorePartenza + 459.67) / 1.8, StrFormattazione)
                     End If
                 Case 2
@@ -271,11 +269,10 @@ Public Class frmConversione
                 ' Disarming first means the writes below, including the one into the box being
                 ' typed in, do not convert. The next key press re-arms it.
                 QualeTextCambia = -1
-                ' These literals use a comma as decimal separator, while the Format results follow
-                ' the current culture.
-                MyInternalControl(0).Text = "-273,15"
-                MyInternalControl(1).Text = "-459,67"
-                MyInternalControl(2).Text = "-218,52"
+                ' Formatted like the results, so the decimal separator follows the current culture.
+                MyInternalControl(0).Text = Format(-273.15, StrFormattazione)
+                MyInternalControl(1).Text = Format(-459.67, StrFormattazione)
+                MyInternalControl(2).Text = Format(-218.52, StrFormattazione)
                 MyInternalControl(3).Text = "0"
             End If
 
@@ -290,7 +287,7 @@ Public Class frmConversione
     ''' <summary>
     ''' Even boxes form the left column and odd boxes the right. Each case walks from the typed box
     ''' along ConvSn or ConvDx within a column and crosses rows with sngFattoreConversione. With set
-    ''' 1, entering 1 in box 0 gives 1.0936133, 100, 3.2808399, 1000 and 39.38558487 in boxes 1 to
+    ''' 1, entering 1 in box 0 gives 1.0936133, 100, 3.2808399, 1000 and 39.37007874 in boxes 1 to
     ''' 5.
     ''' </summary>
     Public Sub ScriviConvSei(ByRef MyInternalControl() As MyTextControls.SPTextBox, ByVal CtrlPartenza As Integer, ByVal ValorePartenza As Double)

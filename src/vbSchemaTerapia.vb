@@ -109,7 +109,7 @@ Public Class vbSchemaTerapia
                 lblIntolleranza1.Dispose()
             End If
             GroupFirstTherapy.Visible = booUsoInsulina
-            grpTipiFarmaco2.Visible = booUsoInsulina
+            grpTipiFarmaco2.Visible = Not grpTipiFarmaco2Scelto.Visible
         End If
     End Sub
 
@@ -336,6 +336,7 @@ Public Class vbSchemaTerapia
         AdattaCreatinina(TrackClearance.Value * 5)
         'carico la patologia sulla stessa mappa
         AdattaPatologie(myIntPat)
+        AdattaCreatinina(TrackClearance.Value * 5)
     End Sub
 
 
@@ -548,6 +549,7 @@ Public Class vbSchemaTerapia
                 myIntPat = 4
         End Select
         AdattaPatologie(myIntPat)
+        AdattaCreatinina(TrackClearance.Value * 5)
     End Sub
 
     Private Sub myChkAnziano_CheckedChanged(sender As Object, e As EventArgs)
@@ -573,8 +575,10 @@ Public Class vbSchemaTerapia
         Else
             myIntPat = 128
         End If
+        MylblADA.Visible = (myIntPat = 128)
 
         AdattaPatologie(myIntPat)
+        AdattaCreatinina(TrackClearance.Value * 5)
     End Sub
 
     Private Sub GroupBox1_Paint(sender As Object, e As PaintEventArgs)

@@ -53,7 +53,11 @@ Public Class ConversioneTests
         Dim caselle = CaselleDi(finestra)
         Assert.Equal("Lunghezze (metri)", Sottoscelta(finestra, 0).Text)
         Scrivi(caselle(0), "1")
-        Assert.Equal({"1,0936133", "100", "3,2808399", "1000"}, Testi(caselle.Skip(1).Take(4)))
+        Assert.Equal({"1,0936133", "100", "3,2808399", "1000", "39,37007874"}, Testi(caselle.Skip(1)))
+
+        Sottoscelta(finestra, 2).Checked = True
+        Scrivi(caselle(0), "1")
+        Assert.Equal({"1,30795062", "1000", "35,31472482", "1000000", "61023,74409"}, Testi(caselle.Skip(1)))
 
         Sottoscelta(finestra, 7).Checked = True
         Assert.Equal({"Millibar (mbar)", "Atmosfera (atm)", "Pascal (Pa) = 1 Nw/m2", "torr (mmHg)", "mm Acqua", "Atmosfera tecnica (ata)"},

@@ -31,6 +31,8 @@ Public Class SchemaTerapiaTests
         Dim rischi = finestra.TTipDiabete.GetToolTip(finestra.lblFirstTherapy)
         Assert.StartsWith("Rischio di: ", rischi)
         Assert.Contains("- Disturbi gastrointestinali", rischi)
+        Assert.Contains("- Acidosi lattica", rischi)
+        Assert.DoesNotContain("Chetoacidosi", rischi)
         Assert.Equal(4, ClassiDi(finestra).Count)
         Assert.Equal("Glitazoni", ClassiDi(finestra)(1).Text)
         Assert.Equal("GLP-1 Receptor Agonists", ClassiDi(finestra)(3).Text)
@@ -124,6 +126,7 @@ Public Class SchemaTerapiaTests
 
         CondizioniDi(finestra)(8).Checked = True
         Assert.False(ada.Visible)
+        Assert.Equal(Color.DarkGreen, finestra.lblFirstTherapy.ForeColor)
         Assert.True(Farmaco(finestra.grp2ndFarmaco, "Saxagliptin").Font.Strikeout)
         Assert.True(Farmaco(finestra.grp2ndFarmaco, "Sitagliptin").Font.Underline)
         Assert.Equal(FontStyle.Regular, Farmaco(finestra.grp2ndFarmaco, "Alogliptin").Font.Style)
