@@ -336,7 +336,6 @@ Public Class vbSchemaTerapia
         AdattaCreatinina(TrackClearance.Value * 5)
         'carico la patologia sulla stessa mappa
         AdattaPatologie(myIntPat)
-        AdattaCreatinina(TrackClearance.Value * 5)
     End Sub
 
 
@@ -439,8 +438,9 @@ Public Class vbSchemaTerapia
 
                     Else
                         ' Tags of 99 or more belong to radio buttons not yet given a class and to
-                        ' the ADA label; they keep their style.
-                        If intNomeFarmaco < 99 Then
+                        ' the ADA label; they keep their style. Tag 0 is Metformina's label (class 0
+                        ' is on no button), which keeps the colour AdattaCreatinina gives it.
+                        If intNomeFarmaco > 0 And intNomeFarmaco < 99 Then
                             If OgCtk.Name = "a" Then
                                 ' Second-level class buttons (Name "a") also need bit 64 in
                                 ' F2Scelta to count as second choice. For numberPat 4 the mask is
@@ -549,7 +549,6 @@ Public Class vbSchemaTerapia
                 myIntPat = 4
         End Select
         AdattaPatologie(myIntPat)
-        AdattaCreatinina(TrackClearance.Value * 5)
     End Sub
 
     Private Sub myChkAnziano_CheckedChanged(sender As Object, e As EventArgs)
@@ -578,7 +577,6 @@ Public Class vbSchemaTerapia
         MylblADA.Visible = (myIntPat = 128)
 
         AdattaPatologie(myIntPat)
-        AdattaCreatinina(TrackClearance.Value * 5)
     End Sub
 
     Private Sub GroupBox1_Paint(sender As Object, e As PaintEventArgs)
