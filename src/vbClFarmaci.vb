@@ -16,13 +16,12 @@ Public Class vbClFarmaci
         ' columns 200 apart. Label 10 lands in column 1, row 1, at (230, 65).
         createLabel(MatrixLbl, 9, 40, 30, 25, 200)
 
-        Dim i, k As Integer
+        Dim i As Integer
 
         Dim myFont As New Font("", 12, FontStyle.Bold)
         Dim MyLabelText As String
         Dim klasseBefore As Integer = -1
 
-        Dim prima As String = ""
         For i = 0 To numeroElementi - 1
             MatrixLbl(i).Font = myFont
             MyLabelText = arFarmaciDiabete(i).Farmaco
