@@ -76,7 +76,6 @@ Module basDati
         arFarmaciDiabete(0).Patologie = 0
         arFarmaciDiabete(0).PatologieNO = 0
         arFarmaciDiabete(0).F2Scelta = 0
-        arFarmaciDiabete(0).F2Scelta = 0
         arFarmaciDiabete(0).Commerciale = "Generico, Glucophage, Metfonorm, Metforal, Slowmet, Zuglimet, Associazioni *"
 
         arFarmaciDiabete(1).IdFarmaco = 1
