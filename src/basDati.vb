@@ -27,7 +27,7 @@ Module basDati
     ''' Four rows of five, as many rows as arAssocia2Farmaco has entries. All values lie in 1-6
     ''' except -1.
     ''' </summary>
-    Public aeAssocia3Farmaco(,) As Integer = {{3, 2, -1, 6, 5}, {3, 1, 4, 6, 5}, {4, 1, 2, 6, 5}, {3, 2, -1, 6, 5}}
+    Public arAssocia3Farmaco(,) As Integer = {{3, 2, -1, 6, 5}, {3, 1, 4, 6, 5}, {4, 1, 2, 6, 5}, {3, 2, -1, 6, 5}}
 
     Public EffettiCollaterali() As String = {"Ipoglicemia", "Aumento di peso", "Pancreatite", "Fratture ossee", "Scompenso cardiaco",
                                    "Disturbi gastrointestinali", "Acidosi lattica", "Chetoacidosi", "Scompenso cardiaco (per saxagliptin e alogliptin)",

@@ -211,7 +211,7 @@ Public Class vbSchemaTerapia
         For i As Integer = 0 To 4
             ' The row is the class index minus one, so classes offered at the second level start
             ' at 1. A negative entry is an empty slot: the button is left blank with no tag.
-            iTerzoFarmaco = aeAssocia3Farmaco(drugChosen - 1, i)
+            iTerzoFarmaco = arAssocia3Farmaco(drugChosen - 1, i)
             If iTerzoFarmaco >= 0 Then
                 btn3rdDrag(i).Text = arClassiDiabete(iTerzoFarmaco).Classe
                 btn3rdDrag(i).Tag = CStr(iTerzoFarmaco)
