@@ -587,61 +587,61 @@ Public Class vbSchemaTerapia
     End Sub
 
     Private Function CalcolaEffettiCollaterali(MyEffetti As Integer) As String
-        Dim intTestko As Integer
+        Dim intNumEffetti As Integer
         ' Six slots, so a mask with more than six of the ten bits set runs past the array and
         ' throws.
-        Dim strTest(5) As String
+        Dim strEffetti(5) As String
         CalcolaEffettiCollaterali = ""
         ' Bit n selects EffettiCollaterali(n). A mask of 5 gives "Rischio di:" followed by effects
         ' 0 and 2, one per line; 0 gives an empty string.
         If (MyEffetti And 1) Then
-            strTest(intTestko) = EffettiCollaterali(0)
-            intTestko = intTestko + 1
+            strEffetti(intNumEffetti) = EffettiCollaterali(0)
+            intNumEffetti = intNumEffetti + 1
         End If
         If (MyEffetti And 2) Then
-            strTest(intTestko) = EffettiCollaterali(1)
-            intTestko = intTestko + 1
+            strEffetti(intNumEffetti) = EffettiCollaterali(1)
+            intNumEffetti = intNumEffetti + 1
         End If
         If (MyEffetti And 4) Then
-            strTest(intTestko) = EffettiCollaterali(2)
-            intTestko = intTestko + 1
+            strEffetti(intNumEffetti) = EffettiCollaterali(2)
+            intNumEffetti = intNumEffetti + 1
         End If
         If (MyEffetti And 8) Then
-            strTest(intTestko) = EffettiCollaterali(3)
-            intTestko = intTestko + 1
+            strEffetti(intNumEffetti) = EffettiCollaterali(3)
+            intNumEffetti = intNumEffetti + 1
         End If
         If (MyEffetti And 16) Then
-            strTest(intTestko) = EffettiCollaterali(4)
-            intTestko = intTestko + 1
+            strEffetti(intNumEffetti) = EffettiCollaterali(4)
+            intNumEffetti = intNumEffetti + 1
         End If
         If (MyEffetti And 32) Then
-            strTest(intTestko) = EffettiCollaterali(5)
-            intTestko = intTestko + 1
+            strEffetti(intNumEffetti) = EffettiCollaterali(5)
+            intNumEffetti = intNumEffetti + 1
         End If
         If (MyEffetti And 64) Then
-            strTest(intTestko) = EffettiCollaterali(6)
-            intTestko = intTestko + 1
+            strEffetti(intNumEffetti) = EffettiCollaterali(6)
+            intNumEffetti = intNumEffetti + 1
         End If
         If (MyEffetti And 128) Then
-            strTest(intTestko) = EffettiCollaterali(7)
-            intTestko = intTestko + 1
+            strEffetti(intNumEffetti) = EffettiCollaterali(7)
+            intNumEffetti = intNumEffetti + 1
         End If
         If (MyEffetti And 256) Then
-            strTest(intTestko) = EffettiCollaterali(8)
-            intTestko = intTestko + 1
+            strEffetti(intNumEffetti) = EffettiCollaterali(8)
+            intNumEffetti = intNumEffetti + 1
         End If
         If (MyEffetti And 512) Then
-            strTest(intTestko) = EffettiCollaterali(9)
-            intTestko = intTestko + 1
+            strEffetti(intNumEffetti) = EffettiCollaterali(9)
+            intNumEffetti = intNumEffetti + 1
         End If
-        If Len(strTest(0)) > 0 Then
+        If Len(strEffetti(0)) > 0 Then
             CalcolaEffettiCollaterali = "Rischio di: "
 
-            For Each StrTst As String In strTest
+            For Each StrEffetto As String In strEffetti
                 ' Slots fill from the front, so the first empty one ends the list.
-                If Len(StrTst) = 0 Then Exit For
-                CalcolaEffettiCollaterali = CalcolaEffettiCollaterali & vbCr & "- " & StrTst
-            Next StrTst
+                If Len(StrEffetto) = 0 Then Exit For
+                CalcolaEffettiCollaterali = CalcolaEffettiCollaterali & vbCr & "- " & StrEffetto
+            Next StrEffetto
         End If
 
 
