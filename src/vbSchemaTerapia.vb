@@ -51,13 +51,13 @@ Public Class vbSchemaTerapia
     End Sub
 
     'messaggio iniziale
-    Public Sub MostraMessaggi(booUsoInsulina As Boolean, myMsg As Integer)
+    Public Sub MostraMessaggi(booMostraTerapia As Boolean, myMsg As Integer)
         ' False hides the therapy and shows a guideline message. True removes any message and
         ' shows the therapy again.
-        If booUsoInsulina = False Then
-            secondTherapyView(booUsoInsulina)
-            GroupFirstTherapy.Visible = booUsoInsulina
-            grpTipiFarmaco2.Visible = booUsoInsulina
+        If booMostraTerapia = False Then
+            secondTherapyView(booMostraTerapia)
+            GroupFirstTherapy.Visible = booMostraTerapia
+            grpTipiFarmaco2.Visible = booMostraTerapia
             'chiudo eventuali messaggi precedentemente aperti
             If Not IsNothing(lblIntolleranza) Then
                 ' Previous message labels are disposed before new ones are made, so at most one
@@ -108,7 +108,7 @@ Public Class vbSchemaTerapia
             If Not IsNothing(lblIntolleranza1) Then
                 lblIntolleranza1.Dispose()
             End If
-            GroupFirstTherapy.Visible = booUsoInsulina
+            GroupFirstTherapy.Visible = booMostraTerapia
             grpTipiFarmaco2.Visible = Not grpTipiFarmaco2Scelto.Visible
         End If
     End Sub
